@@ -156,7 +156,7 @@ Partial Public Class Form2
         If TextBox1.Text = Form3.currentPass Then
             ' TextBox2.Text is passed along with no length or content check. An empty new-password
             ' box reaches EncryptPass01 as an empty string.
-            EncryptPass01(My.Settings.ur, TextBox2.Text)
+            Form3.EncryptPass01(My.Settings.ur, TextBox2.Text)
             ' The boxes are cleared only after EncryptPass01 returns. If that call throws, this
             ' line and the success message are skipped, and both typed values stay in the boxes.
             TextBox1.Text = ""

@@ -191,6 +191,10 @@ Partial Public Class Form3
             zz += Hex(hash(i))
             i += 1
         End While
+        currentPass = password01
+        If My.Settings.psck = 1 Then
+            Form9.savepass(username, password01)
+        End If
         passwordsave(zz)
     End Sub
 End Class

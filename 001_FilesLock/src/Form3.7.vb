@@ -170,6 +170,129 @@ Partial Public Class Form3
 
 
 
+    ''' <summary>
+    ''' Stores the folder chosen in the main window in the file that protfolder reads back.
+    ''' </summary>
+    Sub protsave(ByVal folderToLock As String)
+
+        Dim fol As String = ""
+
+
+        Dim folder(5) As Integer
+
+        folder(0) = 13361
+        folder(1) = 1506
+        folder(2) = 10739
+        folder(3) = 3268
+        folder(4) = 26612
+        folder(5) = 14698
+
+        folder(0) += 4641
+        folder(1) += 32290
+        folder(2) += 32605
+        folder(3) += 29924
+        folder(4) += 3545
+        folder(5) += 26317
+
+        folder(0) += 32549
+        folder(1) += 24691
+        folder(2) += 16830
+        folder(3) += 16810
+        folder(4) += 31790
+        folder(5) += 27836
+
+        folder(0) += 3569
+        folder(1) += 6182
+        folder(2) += 7356
+        folder(3) += 8010
+        folder(4) += 14561
+        folder(5) += 20930
+
+        folder(0) += 14817
+        folder(1) += 32305
+        folder(2) += 15461
+        folder(3) += 7374
+        folder(4) += 13625
+        folder(5) += 24306
+
+        folder(0) += 26888
+        folder(1) += 21620
+        folder(2) += 22232
+        folder(3) += 7327
+        folder(4) += 21411
+        folder(5) += 2041
+
+        folder(0) += 18305
+        folder(1) += 31040
+        folder(2) += 16690
+        folder(3) += 1856
+        folder(4) += 31512
+        folder(5) += 11892
+
+        folder(0) += 1248
+        folder(1) += 6288
+        folder(2) += 8026
+        folder(3) += 29020
+        folder(4) += 1124
+        folder(5) += 15254
+
+        folder(0) += 25292
+        folder(1) += 28084
+        folder(2) += 22160
+        folder(3) += 7598
+        folder(4) += 10225
+        folder(5) += 31811
+
+        folder(0) += 12327
+        folder(1) += 9054
+        folder(2) += 30912
+        folder(3) += 6262
+        folder(4) += 4848
+        folder(5) += 11043
+
+        folder(0) += 20053
+        folder(1) += 22856
+        folder(2) += 29448
+        folder(3) += 28017
+        folder(4) += 231
+        folder(5) += 29028
+
+        folder(0) += -172938
+        folder(1) += -215814
+        folder(2) += -212413
+        folder(3) += -145366
+        folder(4) += -159387
+        folder(5) += -215040
+
+
+        Dim builder As StringBuilder
+        ' Capacity and maximum are both 6, matching the six array slots; an extra Append would
+        ' throw ArgumentOutOfRangeException.
+        builder = New StringBuilder(6, 6)
+
+
+        ' ChrW throws for values outside -32768..65535, so each column of additions must sum into
+        ' that range.
+        For i As Integer = 0 To folder.Length - 1
+
+            builder.Append(ChrW(folder(i)))
+        Next
+
+        fol = builder.ToString()
+
+
+        Dim isoFile As IsolatedStorageFile
+        isoFile = IsolatedStorageFile.GetMachineStoreForAssembly
+
+        Dim isoStream As New IsolatedStorageFileStream(fol, FileMode.Create, isoFile)
+        Dim writer As New StreamWriter(isoStream)
+        writer.Write(folderToLock)
+        writer.Close()
+
+    End Sub
+
+
+
     Sub ursave()
 
         Dim fol As String = ""

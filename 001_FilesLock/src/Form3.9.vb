@@ -584,11 +584,9 @@ Partial Public Class Form3
                 ' saved would be lost.
                 My.Settings.Save()
 
-                ' Double quotes are stripped from the relative path before it is joined to the
-                ' startup folder. Shell starts the program without waiting for it. If the file
-                ' cannot be found, Shell throws before End is reached, so this instance keeps
-                ' running.
-                Shell(Application.StartupPath.ToString + ccum00.Replace("""", ""), AppWinStyle.MinimizedFocus)
+                ' Shell starts this program again without waiting for it. If it cannot be started,
+                ' Shell throws before End is reached, so this instance keeps running.
+                Shell(Application.ExecutablePath, AppWinStyle.MinimizedFocus)
                 End
             End If
             ' This point is reached only when potr is not 1, because the branch above always ends

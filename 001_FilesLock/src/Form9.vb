@@ -7,9 +7,9 @@ Partial Public Class Form9
 
     Friend WithEvents ListView1 As System.Windows.Forms.ListView
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Dim itemindex As Integer
+    Dim itemindex As Integer = -1
     Dim test As String
-    Private test1 As ArrayList
+    Private test1 As New ArrayList
     Private Sub getpass()
         Dim code As String = ""
         Dim codechars() As Integer = {8284, 30206, 20586, 30498, 18739, 1983, 22415}
@@ -167,9 +167,9 @@ Partial Public Class Form9
         Dim iso As IsolatedStorageFile = IsolatedStorageFile.GetMachineStoreForAssembly()
         ' The store is per machine and per assembly, so every user of this machine shares the
         ' file, and a build with a different assembly identity sees a separate store.
-        ' FileMode.Open throws if the file does not exist, and nothing here catches it, so Load
-        ' fails when nothing has been saved yet.
-        Dim stream As New IsolatedStorageFileStream(code, FileMode.Open, iso)
+        ' FileMode.OpenOrCreate gives an empty file, and so an empty list, when nothing has been
+        ' saved yet.
+        Dim stream As New IsolatedStorageFileStream(code, FileMode.OpenOrCreate, iso)
         Dim sr As New StreamReader(stream)
         ' The body runs at least once even for an empty file. At end of stream ReadLine returns
         ' Nothing, which equals "" in a Visual Basic string comparison, so that case skips to the

@@ -1,0 +1,3 @@
+Public Class Form7
+    Inherits System.Windows.Forms.Form
+End Class
