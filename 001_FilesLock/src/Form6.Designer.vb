@@ -341,7 +341,7 @@ Partial Class Form6
         Me.Label13.AutoEllipsis = True
         Me.Label13.AutoSize = True
         Me.Label13.Location = New System.Drawing.Point(111, 30)
-        Me.Label13.MaximumSize = New System.Drawing.Size(150, 13)
+        Me.Label13.MaximumSize = New System.Drawing.Size(150, 0)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(0, 13)
         Me.Label13.TabIndex = 11
@@ -360,7 +360,7 @@ Partial Class Form6
         Me.Label11.AutoEllipsis = True
         Me.Label11.AutoSize = True
         Me.Label11.Location = New System.Drawing.Point(111, 182)
-        Me.Label11.MaximumSize = New System.Drawing.Size(150, 13)
+        Me.Label11.MaximumSize = New System.Drawing.Size(150, 0)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(0, 13)
         Me.Label11.TabIndex = 9
@@ -379,7 +379,7 @@ Partial Class Form6
         Me.Label9.AutoEllipsis = True
         Me.Label9.AutoSize = True
         Me.Label9.Location = New System.Drawing.Point(111, 144)
-        Me.Label9.MaximumSize = New System.Drawing.Size(150, 13)
+        Me.Label9.MaximumSize = New System.Drawing.Size(150, 0)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(0, 13)
         Me.Label9.TabIndex = 7
@@ -398,7 +398,7 @@ Partial Class Form6
         Me.Label5.AutoEllipsis = True
         Me.Label5.AutoSize = True
         Me.Label5.Location = New System.Drawing.Point(111, 68)
-        Me.Label5.MaximumSize = New System.Drawing.Size(150, 13)
+        Me.Label5.MaximumSize = New System.Drawing.Size(150, 0)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(0, 13)
         Me.Label5.TabIndex = 2
@@ -465,7 +465,7 @@ Partial Class Form6
         Me.Label15.AutoEllipsis = True
         Me.Label15.AutoSize = True
         Me.Label15.Location = New System.Drawing.Point(116, 34)
-        Me.Label15.MaximumSize = New System.Drawing.Size(150, 13)
+        Me.Label15.MaximumSize = New System.Drawing.Size(150, 0)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(0, 13)
         Me.Label15.TabIndex = 21
