@@ -87,7 +87,8 @@ Partial Public Class Form3
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Application.Exit()
+        My.Settings.Save()
+        End
     End Sub
 
 End Class
