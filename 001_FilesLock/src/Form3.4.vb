@@ -148,7 +148,7 @@ Partial Public Class Form3
         qq = sb.ToString
         Dim dt As Date = IO.Directory.GetCreationTime(Application.StartupPath)
         Dim dtcc As Date = DateTime.Now
-        Dim ts As TimeSpan = dt.Date - dtcc.Date
+        Dim ts As TimeSpan = dtcc.Date - dt.Date
         If ts.TotalDays >= 11 And My.Settings.Registered = qq And My.Settings.al = 1 Then
             Me.Enabled = False
             Form1.Enabled = False

@@ -19,4 +19,20 @@ Public Class LicenceTests
         Assert.Equal(0, Settings.al)
     End Sub
 
+    <Fact>
+    Public Sub TrialDisablesTheWindowsElevenDaysAfterTheProgramFolderWasMade()
+        Directory.SetLastWriteTime(Application.StartupPath, Date.Now.AddDays(-20))
+        OnUi(Sub()
+                 Forms.Form3.Show()
+                 Assert.False(Forms.Form3.Enabled)
+                 Assert.False(Forms.Form1.Enabled)
+             End Sub)
+        Directory.SetLastWriteTime(Application.StartupPath, Date.Now)
+        OnUi(Sub()
+                 Forms.Form3.Show()
+                 Assert.True(Forms.Form3.Enabled)
+                 Assert.True(Forms.Form1.Enabled)
+             End Sub)
+    End Sub
+
 End Class

@@ -6,8 +6,10 @@ Imports Microsoft.Win32
 
 ''' <summary>
 ''' Base of the window tests. Each test starts and ends with no stored files and no saved
-''' settings, and leaves the Run value as it found it. OnUi runs a body on a new STA thread, so
-''' the default form instances are new for each call, and answers the dialogs it opens.
+''' settings, and leaves the Run value as it found it. It dates the program's folder to now, so
+''' that Form3's trial check does not fire however old the runner's folder is. OnUi runs a body
+''' on a new STA thread, so the default form instances are new for each call, and answers the
+''' dialogs it opens.
 ''' </summary>
 <Collection("UI")>
 Public MustInherit Class UiTest
@@ -34,6 +36,7 @@ Public MustInherit Class UiTest
 
     Protected Sub New()
         runValue = Registry.GetValue("HKEY_CURRENT_USER\" & RunKey, "FilesLock", Nothing)
+        Directory.SetLastWriteTime(Application.StartupPath, Date.Now)
         Clean()
     End Sub
 
