@@ -31,13 +31,14 @@ Public Class MainWindowTests
     Public Sub AutorunSwitchesTheRunValue()
         OnUi(Sub()
                  Forms.Form2.Show()
-                 Assert.True(Forms.Form2.RadioButton1.Checked)
-                 Forms.Form2.RadioButton2.Checked = True
+                 Assert.True(Forms.Form2.RadioButton2.Checked)
                  Assert.Null(Registry.GetValue("HKEY_CURRENT_USER\" & RunKey, "FilesLock", Nothing))
-                 Assert.Equal(0, Settings.AutorunOn)
                  Forms.Form2.RadioButton1.Checked = True
                  Assert.Equal(Application.ExecutablePath, Registry.GetValue("HKEY_CURRENT_USER\" & RunKey, "FilesLock", Nothing))
                  Assert.Equal(1, Settings.AutorunOn)
+                 Forms.Form2.RadioButton2.Checked = True
+                 Assert.Null(Registry.GetValue("HKEY_CURRENT_USER\" & RunKey, "FilesLock", Nothing))
+                 Assert.Equal(0, Settings.AutorunOn)
              End Sub)
     End Sub
 
