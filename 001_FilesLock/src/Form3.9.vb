@@ -284,7 +284,6 @@ Partial Public Class Form3
         For val1 = 0 To array111.Length - 1
             charAppend111.Append(ChrW(array111(val1)))
         Next
-        ' Used only in the restart branch, as the program path relative to the startup folder.
         ccum00 = charAppend111.ToString
 #End Region
         ccum01 = ""
