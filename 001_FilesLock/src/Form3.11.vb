@@ -57,8 +57,8 @@ Partial Public Class Form3
     End Sub
 
     ''' <summary>
-    ''' Computes the same keyed hash as EncryptPass01 and compares it, the way passretr01 stores
-    ''' it, with the one passwordsave wrote.
+    ''' Computes the same keyed hash as EncryptPass01 and compares it with the one passwordsave
+    ''' wrote, which passretr01 reads into Pass.
     ''' </summary>
     Public Sub checkPass01(ByVal username As String, ByVal password01 As String)
         Dim zz As String = ""
@@ -72,7 +72,7 @@ Partial Public Class Form3
             i += 1
         End While
         passretr01()
-        If CStr(zz.GetHashCode) = My.Settings.Pass Then
+        If zz = My.Settings.Pass Then
             Form1.Show()
             Me.Hide()
         Else

@@ -392,7 +392,7 @@ Partial Public Class Form3
                 My.Settings.Pass = ""
                 My.Settings.Save()
             Else
-                My.Settings.Pass = CStr(salida.GetHashCode)
+                My.Settings.Pass = salida
                 My.Settings.Save()
             End If
         Catch ex As Exception
