@@ -404,15 +404,18 @@ Partial Public Class Form3
 
         Try
             Dim fs As New IsolatedStorageFileStream(userfilename, FileMode.Create, store)
-            ' Create a writer on the storage file.
-            Dim w As New StreamWriter(fs)
+            ' Create a writer on the storage file; End Using closes it and the file on every path.
+            Using w As New StreamWriter(fs)
 
-            ' Write the password to the storage file.
-            w.Write(passtosave)
+                ' Write the password to the storage file.
+                w.Write(passtosave)
 
-            w.Close()
+            End Using
         Catch ex As Exception
-            ' ignore exceptions raised when the storage limit has been exceeded
+            ' The password was not stored (no rights, storage limit exceeded): say so, and leave
+            ' FS and this window as they are.
+            MsgBox(ex.Message.ToString)
+            Exit Sub
         End Try
 
         My.Settings.FS = "11008"
