@@ -456,11 +456,12 @@ Public Class Form6
         ' stocam dimensiunea folderului protejat
         Dim pth As DirectoryInfo = New DirectoryInfo(My.Settings.FolderToLock)
         ' dirSize returns bytes. For example, 1,572,864 bytes / 1024 / 1024 = 1.5, which is
-        ' rounded to two decimals and shown followed by size.
-        Dim mega As Decimal = dirSize(pth) / 1024 / 1024
+        ' rounded to two decimals and shown followed by size. When dirSize throws, mega stays
+        ' Nothing, so mega.Value throws below as well and Label7 stays empty instead of showing 0.
+        Dim mega As Decimal? = dirSize(pth) / 1024 / 1024
         Label13.Text = pth.Name
         Label5.Text = pth.Parent.FullName
-        Label7.Text = Math.Round(mega, 2) & size
+        Label7.Text = Math.Round(mega.Value, 2) & size
         ' Both counts include every nested level. An inaccessible subfolder makes the enumeration
         ' throw, and the whole line is skipped.
         Label9.Text = countallfls(pth) & month & countalldrs(pth) & day
