@@ -4,13 +4,13 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 export MONO_IOMAP=all
-dotnet build 001_FilesLock/tests/FilesLock.Tests.vbproj -nologo -v q
-dotnet build 002_jaldebex/tests/jaldebex.Tests.csproj -nologo -v q
+dotnet build FilesLock/tests/FilesLock.Tests.vbproj -nologo -v q
+dotnet build jaldebex/tests/jaldebex.Tests.csproj -nologo -v q
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: *//')
 runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 results=$(mktemp -d)
 status=0
-for tests in 001_FilesLock/tests/bin/Debug/net48/FilesLock.Tests.dll 002_jaldebex/tests/bin/Debug/net48/jaldebex.Tests.dll; do
+for tests in FilesLock/tests/bin/Debug/net48/FilesLock.Tests.dll jaldebex/tests/bin/Debug/net48/jaldebex.Tests.dll; do
   xvfb-run -a mono "$runner" "$tests" -noappdomain -parallel none -nologo -xml "$results/$(basename "$tests").xml" || status=1
 done
 cat "$results"/*.xml | awk '
