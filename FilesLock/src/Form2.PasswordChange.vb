@@ -13,17 +13,16 @@ Partial Public Class Form2
     ''' pays the cost of building them again.
     ''' </summary>
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' These four locals start empty but are always overwritten at 38, 60, 82 and 104 before
-        ' anything reads them. Whoops01 and Whoops02 become the error message and caption, and
-        ' Whopping and WhopWhopWhop become the success message and caption.
-        Dim Whoops01 As String = ""
-        Dim Whoops02 As String = ""
-        Dim Whopping As String = ""
-        Dim WhopWhopWhop As String = ""
+        ' These four locals start empty but are always overwritten below before anything reads
+        ' them.
+        Dim errorMessage As String = ""
+        Dim errorCaption As String = ""
+        Dim successMessage As String = ""
+        Dim successCaption As String = ""
 
 
         ' The bound 35 is the upper index, not the count, so this array holds 36 elements, indices
-        ' 0 to 35. The StringBuilder at 34 is sized to match, so both must change together.
+        ' 0 to 35. The StringBuilder below is sized to match, so both must change together.
         Dim y As Integer() = New Integer(35) {}
         ' The variable value serves two purposes. It is the base offset for every indexed
         ' assignment below, and it is also the counter of each For loop. It must be 0 whenever a
@@ -47,28 +46,28 @@ Partial Public Class Form2
         y(value) = y(value) + 13809 : y(value + 1) = y(value + 1) + 6635 : y(value + 2) = y(value + 2) + 16936 : y(value + 3) = y(value + 3) + 9889 : y(value + 4) = y(value + 4) + 5272 : y(value + 5) = y(value + 5) + 8131 : y(value + 6) = y(value + 6) + 18818 : y(value + 7) = y(value + 7) + 19251 : y(value + 8) = y(value + 8) + 26435 : y(value + 9) = y(value + 9) + 5593 : y(value + 10) = y(value + 10) + 3895 : y(value + 11) = y(value + 11) + 11110 : y(value + 12) = y(value + 12) + 14061 : y(value + 13) = y(value + 13) + 18767 : y(value + 14) = y(value + 14) + 13242 : y(value + 15) = y(value + 15) + 3703 : y(value + 16) = y(value + 16) + 29743 : y(value + 17) = y(value + 17) + 21866 : y(value + 18) = y(value + 18) + 24066 : y(value + 19) = y(value + 19) + 21774 : y(value + 20) = y(value + 20) + 15458 : y(value + 21) = y(value + 21) + 25649 : y(value + 22) = y(value + 22) + 18899 : y(value + 23) = y(value + 23) + 24175 : y(value + 24) = y(value + 24) + 31236 : y(value + 25) = y(value + 25) + 23863 : y(value + 26) = y(value + 26) + 2878 : y(value + 27) = y(value + 27) + 19956 : y(value + 28) = y(value + 28) + 25692 : y(value + 29) = y(value + 29) + 30389 : y(value + 30) = y(value + 30) + 11115 : y(value + 31) = y(value + 31) + 17595 : y(value + 32) = y(value + 32) + 8801 : y(value + 33) = y(value + 33) + 23771 : y(value + 34) = y(value + 34) + 662 : y(value + 35) = y(value + 35) + 25500
         y(value) = y(value) + 5337 : y(value + 1) = y(value + 1) + 25448 : y(value + 2) = y(value + 2) + 29528 : y(value + 3) = y(value + 3) + 10590 : y(value + 4) = y(value + 4) + 3006 : y(value + 5) = y(value + 5) + 30073 : y(value + 6) = y(value + 6) + 27432 : y(value + 7) = y(value + 7) + 298 : y(value + 8) = y(value + 8) + 27365 : y(value + 9) = y(value + 9) + 14238 : y(value + 10) = y(value + 10) + 19489 : y(value + 11) = y(value + 11) + 5439 : y(value + 12) = y(value + 12) + 482 : y(value + 13) = y(value + 13) + 4147 : y(value + 14) = y(value + 14) + 9222 : y(value + 15) = y(value + 15) + 14824 : y(value + 16) = y(value + 16) + 6950 : y(value + 17) = y(value + 17) + 2542 : y(value + 18) = y(value + 18) + 21635 : y(value + 19) = y(value + 19) + 1195 : y(value + 20) = y(value + 20) + 1642 : y(value + 21) = y(value + 21) + 17588 : y(value + 22) = y(value + 22) + 4277 : y(value + 23) = y(value + 23) + 25540 : y(value + 24) = y(value + 24) + 8785 : y(value + 25) = y(value + 25) + 26801 : y(value + 26) = y(value + 26) + 21485 : y(value + 27) = y(value + 27) + 18898 : y(value + 28) = y(value + 28) + 10568 : y(value + 29) = y(value + 29) + 20391 : y(value + 30) = y(value + 30) + 13745 : y(value + 31) = y(value + 31) + 16847 : y(value + 32) = y(value + 32) + 17841 : y(value + 33) = y(value + 33) + 22662 : y(value + 34) = y(value + 34) + 16132 : y(value + 35) = y(value + 35) + 32581
         ' This last line brings each element back into character range. ChrW accepts only −32768
-        ' to 65535, so a column whose final sum falls outside that range makes ChrW at 36 throw an
+        ' to 65535, so a column whose final sum falls outside that range makes ChrW below throw an
         ' ArgumentException and ends the click handler.
         y(value) = y(value) + -159121 : y(value + 1) = y(value + 1) + -210703 : y(value + 2) = y(value + 2) + -193509 : y(value + 3) = y(value + 3) + -189882 : y(value + 4) = y(value + 4) + -127527 : y(value + 5) = y(value + 5) + -184918 : y(value + 6) = y(value + 6) + -221370 : y(value + 7) = y(value + 7) + -175109 : y(value + 8) = y(value + 8) + -138368 : y(value + 9) = y(value + 9) + -161151 : y(value + 10) = y(value + 10) + -183183 : y(value + 11) = y(value + 11) + -148542 : y(value + 12) = y(value + 12) + -149507 : y(value + 13) = y(value + 13) + -137132 : y(value + 14) = y(value + 14) + -157828 : y(value + 15) = y(value + 15) + -164897 : y(value + 16) = y(value + 16) + -188021 : y(value + 17) = y(value + 17) + -197251 : y(value + 18) = y(value + 18) + -168224 : y(value + 19) = y(value + 19) + -197037 : y(value + 20) = y(value + 20) + -162306 : y(value + 21) = y(value + 21) + -200637 : y(value + 22) = y(value + 22) + -160854 : y(value + 23) = y(value + 23) + -175364 : y(value + 24) = y(value + 24) + -166061 : y(value + 25) = y(value + 25) + -227505 : y(value + 26) = y(value + 26) + -206148 : y(value + 27) = y(value + 27) + -253616 : y(value + 28) = y(value + 28) + -136270 : y(value + 29) = y(value + 29) + -206620 : y(value + 30) = y(value + 30) + -199196 : y(value + 31) = y(value + 31) + -209423 : y(value + 32) = y(value + 32) + -172094 : y(value + 33) = y(value + 33) + -184713 : y(value + 34) = y(value + 34) + -163814 : y(value + 35) = y(value + 35) + -216217
         ' Capacity and maximum capacity are both 36, exactly the array length. If the array grew
         ' without this limit growing too, the 37th Append would throw an
         ' ArgumentOutOfRangeException.
-        Dim builder As New StringBuilder(36, 36)
+        Dim errorMessageBuilder As New StringBuilder(36, 36)
         ' When this loop finishes normally, value is left at y.Length, which is 36, not 35. That
-        ' is why value is reset at 43.
+        ' is why value is reset before the next block.
         For value = 0 To y.Length - 1
             ' Each Integer becomes one UTF-16 char, so the resulting string has exactly one char
             ' per array element.
-            builder.Append(ChrW(y(value)))
+            errorMessageBuilder.Append(ChrW(y(value)))
         Next
-        Whoops01 = builder.ToString()
+        errorMessage = errorMessageBuilder.ToString()
 
 
-        Whoops02 = ""
-        ' Bound 7 means 8 elements. This must match the StringBuilder size at 56.
+        errorCaption = ""
+        ' Bound 7 means 8 elements. This must match the StringBuilder size below.
         Dim t As Integer() = New Integer(7) {}
-        ' This reset is required. The loop at 35 left value at 36, and t has only 8 elements, so
-        ' t(value) at 44 would throw an IndexOutOfRangeException without it.
+        ' This reset is required. The loop above left value at 36, and t has only 8 elements, so
+        ' t(value) below would throw an IndexOutOfRangeException without it.
         value = 0
         t(value) = 23429 : t(value + 1) = 18124 : t(value + 2) = 16482 : t(value + 3) = 17486 : t(value + 4) = 15797 : t(value + 5) = 31852 : t(value + 6) = 20529 : t(value + 7) = 13073
         t(value) = t(value) + 1554 : t(value + 1) = t(value + 1) + 6045 : t(value + 2) = t(value + 2) + 2818 : t(value + 3) = t(value + 3) + 8627 : t(value + 4) = t(value + 4) + 4145 : t(value + 5) = t(value + 5) + 23925 : t(value + 6) = t(value + 6) + 23077 : t(value + 7) = t(value + 7) + 27280
@@ -81,23 +80,23 @@ Partial Public Class Form2
         t(value) = t(value) + 13112 : t(value + 1) = t(value + 1) + 16752 : t(value + 2) = t(value + 2) + 32577 : t(value + 3) = t(value + 3) + 24404 : t(value + 4) = t(value + 4) + 14772 : t(value + 5) = t(value + 5) + 9533 : t(value + 6) = t(value + 6) + 29529 : t(value + 7) = t(value + 7) + 5328
         t(value) = t(value) + 4918 : t(value + 1) = t(value + 1) + 7440 : t(value + 2) = t(value + 2) + 10260 : t(value + 3) = t(value + 3) + 9794 : t(value + 4) = t(value + 4) + 17206 : t(value + 5) = t(value + 5) + 1617 : t(value + 6) = t(value + 6) + 3529 : t(value + 7) = t(value + 7) + 26872
         t(value) = t(value) + 5845 : t(value + 1) = t(value + 1) + 21105 : t(value + 2) = t(value + 2) + 1463 : t(value + 3) = t(value + 3) + 22661 : t(value + 4) = t(value + 4) + 32109 : t(value + 5) = t(value + 5) + 19755 : t(value + 6) = t(value + 6) + 7995 : t(value + 7) = t(value + 7) + 12062
-        ' As at 33, every final sum must lie within ChrW's range −32768 to 65535, or the loop at
-        ' 57 throws.
+        ' As above, every final sum must lie within ChrW's range −32768 to 65535, or the loop
+        ' below throws.
         t(value) = t(value) + -102582 : t(value + 1) = t(value + 1) + -159983 : t(value + 2) = t(value + 2) + -161662 : t(value + 3) = t(value + 3) + -177707 : t(value + 4) = t(value + 4) + -189067 : t(value + 5) = t(value + 5) + -180507 : t(value + 6) = t(value + 6) + -189502 : t(value + 7) = t(value + 7) + -148352
         ' The limit of 8 equals t.Length. Appending a ninth char would throw an
         ' ArgumentOutOfRangeException.
-        Dim builder04 As New StringBuilder(8, 8)
+        Dim errorCaptionBuilder As New StringBuilder(8, 8)
         ' After this loop value is 8, so the next block must reset it before indexing x.
         For value = 0 To t.Length - 1
-            builder04.Append(ChrW(t(value)))
+            errorCaptionBuilder.Append(ChrW(t(value)))
         Next
-        Whoops02 = builder04.ToString()
+        errorCaption = errorCaptionBuilder.ToString()
 
 
-        Whopping = ""
-        ' Bound 29 means 30 elements. This must match the StringBuilder size at 78.
+        successMessage = ""
+        ' Bound 29 means 30 elements. This must match the StringBuilder size below.
         Dim x As Integer() = New Integer(29) {}
-        ' The loop at 57 left value at 8. Because x is large enough, forgetting this reset would
+        ' The loop above left value at 8. Because x is large enough, forgetting this reset would
         ' not throw; it would quietly shift every assignment in the block by 8 and push the last
         ' ones out of range.
         value = 0
@@ -115,19 +114,19 @@ Partial Public Class Form2
         ' These final sums must lie within ChrW's range, as with the other blocks.
         x(value) = x(value) + -158034 : x(value + 1) = x(value + 1) + -138990 : x(value + 2) = x(value + 2) + -163050 : x(value + 3) = x(value + 3) + -149692 : x(value + 4) = x(value + 4) + -249106 : x(value + 5) = x(value + 5) + -230254 : x(value + 6) = x(value + 6) + -190454 : x(value + 7) = x(value + 7) + -190329 : x(value + 8) = x(value + 8) + -186163 : x(value + 9) = x(value + 9) + -172093 : x(value + 10) = x(value + 10) + -234159 : x(value + 11) = x(value + 11) + -116783 : x(value + 12) = x(value + 12) + -222323 : x(value + 13) = x(value + 13) + -193803 : x(value + 14) = x(value + 14) + -163387 : x(value + 15) = x(value + 15) + -206793 : x(value + 16) = x(value + 16) + -178838 : x(value + 17) = x(value + 17) + -227793 : x(value + 18) = x(value + 18) + -207201 : x(value + 19) = x(value + 19) + -169757 : x(value + 20) = x(value + 20) + -246891 : x(value + 21) = x(value + 21) + -186220 : x(value + 22) = x(value + 22) + -202492 : x(value + 23) = x(value + 23) + -119755 : x(value + 24) = x(value + 24) + -177027 : x(value + 25) = x(value + 25) + -161701 : x(value + 26) = x(value + 26) + -216668 : x(value + 27) = x(value + 27) + -178617 : x(value + 28) = x(value + 28) + -155368 : x(value + 29) = x(value + 29) + -186713
         ' The limit of 30 equals x.Length. One more Append than that would throw.
-        Dim builder09 As New StringBuilder(30, 30)
+        Dim successMessageBuilder As New StringBuilder(30, 30)
         ' After this loop value is 30.
         For value = 0 To x.Length - 1
-            builder09.Append(ChrW(x(value)))
+            successMessageBuilder.Append(ChrW(x(value)))
         Next
-        Whopping = builder09.ToString()
+        successMessage = successMessageBuilder.ToString()
 
 
-        WhopWhopWhop = ""
-        ' Bound 23 means 24 elements. This must match the StringBuilder size at 100.
+        successCaption = ""
+        ' Bound 23 means 24 elements. This must match the StringBuilder size below.
         Dim q As Integer() = New Integer(23) {}
-        ' This reset is required. value is 30 after the loop at 79, beyond q's last index of 23,
-        ' so q(value) at 88 would throw an IndexOutOfRangeException.
+        ' This reset is required. value is 30 after the loop above, beyond q's last index of 23,
+        ' so q(value) below would throw an IndexOutOfRangeException.
         value = 0
         q(value) = 20114 : q(value + 1) = 12506 : q(value + 2) = 24310 : q(value + 3) = 24377 : q(value + 4) = 25184 : q(value + 5) = 8712 : q(value + 6) = 18662 : q(value + 7) = 7998 : q(value + 8) = 1550 : q(value + 9) = 29704 : q(value + 10) = 25355 : q(value + 11) = 19102 : q(value + 12) = 6079 : q(value + 13) = 32701 : q(value + 14) = 2254 : q(value + 15) = 23790 : q(value + 16) = 15176 : q(value + 17) = 22015 : q(value + 18) = 21176 : q(value + 19) = 27488 : q(value + 20) = 21660 : q(value + 21) = 8254 : q(value + 22) = 1160 : q(value + 23) = 10893
         q(value) = q(value) + 1671 : q(value + 1) = q(value + 1) + 29800 : q(value + 2) = q(value + 2) + 8578 : q(value + 3) = q(value + 3) + 369 : q(value + 4) = q(value + 4) + 2464 : q(value + 5) = q(value + 5) + 8205 : q(value + 6) = q(value + 6) + 6921 : q(value + 7) = q(value + 7) + 19895 : q(value + 8) = q(value + 8) + 28537 : q(value + 9) = q(value + 9) + 11970 : q(value + 10) = q(value + 10) + 19824 : q(value + 11) = q(value + 11) + 15671 : q(value + 12) = q(value + 12) + 9752 : q(value + 13) = q(value + 13) + 12227 : q(value + 14) = q(value + 14) + 16142 : q(value + 15) = q(value + 15) + 24766 : q(value + 16) = q(value + 16) + 20395 : q(value + 17) = q(value + 17) + 32476 : q(value + 18) = q(value + 18) + 21904 : q(value + 19) = q(value + 19) + 23565 : q(value + 20) = q(value + 20) + 17015 : q(value + 21) = q(value + 21) + 5257 : q(value + 22) = q(value + 22) + 30099 : q(value + 23) = q(value + 23) + 22308
@@ -143,11 +142,11 @@ Partial Public Class Form2
         ' These final sums must lie within ChrW's range, as with the other blocks.
         q(value) = q(value) + -199934 : q(value + 1) = q(value + 1) + -182771 : q(value + 2) = q(value + 2) + -179863 : q(value + 3) = q(value + 3) + -176975 : q(value + 4) = q(value + 4) + -203762 : q(value + 5) = q(value + 5) + -135626 : q(value + 6) = q(value + 6) + -185020 : q(value + 7) = q(value + 7) + -184136 : q(value + 8) = q(value + 8) + -190237 : q(value + 9) = q(value + 9) + -185567 : q(value + 10) = q(value + 10) + -234636 : q(value + 11) = q(value + 11) + -229751 : q(value + 12) = q(value + 12) + -139157 : q(value + 13) = q(value + 13) + -236745 : q(value + 14) = q(value + 14) + -215997 : q(value + 15) = q(value + 15) + -197895 : q(value + 16) = q(value + 16) + -171675 : q(value + 17) = q(value + 17) + -163949 : q(value + 18) = q(value + 18) + -167638 : q(value + 19) = q(value + 19) + -180482 : q(value + 20) = q(value + 20) + -189814 : q(value + 21) = q(value + 21) + -200563 : q(value + 22) = q(value + 22) + -176661 : q(value + 23) = q(value + 23) + -226050
         ' The limit of 24 equals q.Length. A 25th char would throw.
-        Dim builderendecko As New StringBuilder(24, 24)
+        Dim successCaptionBuilder As New StringBuilder(24, 24)
         For value = 0 To q.Length - 1
-            builderendecko.Append(ChrW(q(value)))
+            successCaptionBuilder.Append(ChrW(q(value)))
         Next
-        WhopWhopWhop = builderendecko.ToString()
+        successCaption = successCaptionBuilder.ToString()
 
 
         ' VB string equality treats Nothing as equal to "". If Form3.currentPass is Nothing, an
@@ -162,14 +161,14 @@ Partial Public Class Form2
             TextBox1.Text = ""
             TextBox2.Text = ""
             ' The first argument of MessageBox.Show is the body text and the second is the
-            ' caption. So Whopping is the message and WhopWhopWhop the title. Unlike the error
-            ' path, these strings are shown without any quote removal.
-            MessageBox.Show(Whopping, WhopWhopWhop, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' caption. So successMessage is the message and successCaption the title. Unlike the
+            ' error path, these strings are shown without any quote removal.
+            MessageBox.Show(successMessage, successCaption, MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             ' On a mismatch nothing is saved and neither box is cleared, so the user can correct
             ' the entry. Both strings have every double-quote character removed before they are
-            ' shown. Whoops01 is the body text and Whoops02 the caption.
-            MessageBox.Show(Whoops01.Replace("""", ""), Whoops02.Replace("""", ""), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            ' shown. errorMessage is the body text and errorCaption the caption.
+            MessageBox.Show(errorMessage.Replace("""", ""), errorCaption.Replace("""", ""), MessageBoxButtons.OK, MessageBoxIcon.Error)
         End If
     End Sub
 
