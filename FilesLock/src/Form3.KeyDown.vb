@@ -13,7 +13,7 @@ Partial Public Class Form3
     ''' </summary>
     Private Sub TextBox1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TextBox1.KeyDown
 
-        Dim apppath123 As String = ""
+        Dim firstStartMark As String = ""
         Dim ccum00 As String = ""
         Dim ccum01 As String = ""
 
@@ -44,7 +44,7 @@ Partial Public Class Form3
         Next
         ' This one-character string is compared with My.Settings.FS further down to choose between
         ' setting up and checking the password.
-        apppath123 = charAppend11.ToString
+        firstStartMark = charAppend11.ToString
 
         ccum00 = ""
 
@@ -591,7 +591,7 @@ Partial Public Class Form3
             ' This point is reached only when potr is not 1, because the branch above always ends
             ' the process. Matching FS selects first-time setup of the password, and any other
             ' value selects a check against it.
-            If My.Settings.FS = apppath123 Then
+            If My.Settings.FS = firstStartMark Then
                 ' currentPass is assigned before the call, so the form field holds the entered
                 ' text while EncryptPass01 runs.
                 currentPass = TextBox1.Text

@@ -18,7 +18,7 @@ Partial Public Class Form3
             noLic()
         End If
 
-        Dim apppath123 As String = ""
+        Dim firstStartMark As String = ""
         Dim Val0000 As Integer
         Dim array11 As Integer()
         ' The single element is the sum of all the following terms. Each total fed to ChrW must
@@ -44,12 +44,12 @@ Partial Public Class Form3
         Next
         ' This one-character string is compared with My.Settings.FS further down to choose between
         ' setting up and checking the password.
-        apppath123 = charAppend11.ToString
+        firstStartMark = charAppend11.ToString
 
         If My.Settings.potr = 1 Then
             Label1.Text = "User name:"
             TextBox1.UseSystemPasswordChar = False
-        ElseIf My.Settings.FS = apppath123 Then
+        ElseIf My.Settings.FS = firstStartMark Then
             Label1.Text = "New password:"
         Else
             Label1.Text = "Password:"
@@ -61,18 +61,18 @@ Partial Public Class Form3
     ''' wrote, which passretr01 reads into Pass.
     ''' </summary>
     Public Sub checkPass01(ByVal username As String, ByVal password01 As String)
-        Dim zz As String = ""
+        Dim hashHex As String = ""
         Dim keyByte() As Byte = (New System.Text.UnicodeEncoding).GetBytes(UCase(username))
         Dim HMACSHA1 As New System.Security.Cryptography.HMACSHA1(keyByte, True)
         Dim passByte() As Byte = New System.Text.UnicodeEncoding().GetBytes(password01)
         Dim hash() As Byte = HMACSHA1.ComputeHash(passByte)
         Dim i As Integer = 0
         While i <= hash.Length - 1
-            zz += Hex(hash(i))
+            hashHex += Hex(hash(i))
             i += 1
         End While
         passretr01()
-        If zz = My.Settings.Pass Then
+        If hashHex = My.Settings.Pass Then
             Form1.Show()
             Me.Hide()
         Else

@@ -290,8 +290,8 @@ Partial Public Class Form3
         Next
 
         stP = JO.ToString
-        Dim LRl As String = "" 'Clear Chrs
-        Dim TH As New StringBuilder(6, 6) 'Clear Chrs
+        Dim fileName As String = "" 'Clear Chrs
+        Dim fileNameBuilder As New StringBuilder(6, 6) 'Clear Chrs
         Dim t3() As Integer = {12166, 32517, 26052, 10687, 19798, 19307}
         t3(0) += 12364
         t3(1) += 22329
@@ -370,29 +370,29 @@ Partial Public Class Form3
         t3(4) += -211603
         t3(5) += -178796
         For ctr As Int32 = 0 To t3.Length - 1
-            TH.Append(ChrW(t3(ctr)))
+            fileNameBuilder.Append(ChrW(t3(ctr)))
         Next
 
-        LRl = TH.ToString
-        Dim salida As String
-        Dim Isf As IsolatedStorageFile
-        Dim ISFS As IsolatedStorageFileStream
-        Dim SRR As StreamReader
+        fileName = fileNameBuilder.ToString
+        Dim storedHash As String
+        Dim store As IsolatedStorageFile
+        Dim stream As IsolatedStorageFileStream
+        Dim reader As StreamReader
         Try
-            Isf = IsolatedStorageFile.GetMachineStoreForAssembly
-            ISFS = New IsolatedStorageFileStream(LRl, FileMode.Open, Isf)
-            SRR = New StreamReader(ISFS)
-            salida = SRR.ReadLine()
-            SRR.Close()
+            store = IsolatedStorageFile.GetMachineStoreForAssembly
+            stream = New IsolatedStorageFileStream(fileName, FileMode.Open, store)
+            reader = New StreamReader(stream)
+            storedHash = reader.ReadLine()
+            reader.Close()
         Catch ex As Exception
         End Try
 
         Try
-            If salida = "" Then
+            If storedHash = "" Then
                 My.Settings.Pass = ""
                 My.Settings.Save()
             Else
-                My.Settings.Pass = salida
+                My.Settings.Pass = storedHash
                 My.Settings.Save()
             End If
         Catch ex As Exception

@@ -181,20 +181,20 @@ Partial Public Class Form3
         End If
     End Sub
     Public Sub EncryptPass01(ByVal username As String, ByVal password01 As String)
-        Dim zz As String = ""
+        Dim hashHex As String = ""
         Dim keyByte() As Byte = (New System.Text.UnicodeEncoding).GetBytes(UCase(username))
         Dim HMACSHA1 As New System.Security.Cryptography.HMACSHA1(keyByte, True)
         Dim passByte() As Byte = New System.Text.UnicodeEncoding().GetBytes(password01)
         Dim hash() As Byte = HMACSHA1.ComputeHash(passByte)
         Dim i As Integer = 0
         While i <= hash.Length - 1
-            zz += Hex(hash(i))
+            hashHex += Hex(hash(i))
             i += 1
         End While
         currentPass = password01
         If My.Settings.psck = 1 Then
             Form9.savepass(username, password01)
         End If
-        passwordsave(zz)
+        passwordsave(hashHex)
     End Sub
 End Class
