@@ -209,7 +209,7 @@ Partial Public Class Form9
     ''' <summary>
     ''' Shows the save-passwords choice; changing Checked runs CheckBox1_CheckedChanged.
     ''' </summary>
-    Private Sub chkd()
+    Private Sub showSavePasswordsChoice()
         If My.Settings.psck = 1 Then
             CheckBox1.Checked = True
         Else

@@ -8,8 +8,8 @@ Partial Public Class Form9
     Friend WithEvents ListView1 As System.Windows.Forms.ListView
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
     Dim itemindex As Integer = -1
-    Dim test As String
-    Private test1 As New ArrayList
+    Dim storedLine As String
+    Private fields As New ArrayList
     Private Sub getpass()
         Dim code As String = ""
         Dim codechars() As Integer = {8284, 30206, 20586, 30498, 18739, 1983, 22415}
@@ -175,29 +175,29 @@ Partial Public Class Form9
         ' Nothing, which equals "" in a Visual Basic string comparison, so that case skips to the
         ' EndOfStream test and the loop ends.
         Do
-            test = sr.ReadLine
+            storedLine = sr.ReadLine
             ' Continue Do in a Do...Loop While goes to the condition, so blank lines are skipped
             ' without adding a row.
-            If test = "" Then
+            If storedLine = "" Then
                 Continue Do
             End If
-            Dim decryptedtext As String = Decryptpass(test)
+            Dim decryptedtext As String = Decryptpass(storedLine)
             For Each s As String In decryptedtext.Split(sepchr)
                 ' Empty pieces are dropped so adjacent separators do not shift the later fields to
                 ' the wrong column.
                 If s = "" Then
                     Continue For
                 End If
-                test1.Add(s)
+                fields.Add(s)
             Next
             itemindex = itemindex + 1
             ' Only the first three pieces are shown, and any further ones are ignored. A line
-            ' giving fewer than three pieces makes test1(1) or test1(2) throw.
-            ListView1.Items.Add(test1(0))
-            ListView1.Items(itemindex).SubItems.Add(test1(1))
-            ListView1.Items(itemindex).SubItems.Add(test1(2))
+            ' giving fewer than three pieces makes fields(1) or fields(2) throw.
+            ListView1.Items.Add(fields(0))
+            ListView1.Items(itemindex).SubItems.Add(fields(1))
+            ListView1.Items(itemindex).SubItems.Add(fields(2))
             ' This is cleared so the next line's fields start again at index 0.
-            test1.Clear()
+            fields.Clear()
         Loop While sr.EndOfStream = False
         ' Closing the reader also closes the isolated storage stream under it.
         sr.Close()
@@ -209,11 +209,11 @@ Partial Public Class Form9
         Form1.Show()
     End Sub
     Private Sub Form9_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The theme is applied before rows are added, then the list is filled before chkd runs and
-        ' the timer starts.
+        ' The theme is applied before rows are added, then the list is filled before
+        ' showSavePasswordsChoice runs and the timer starts.
         Form4.SelectTheme()
         getpass()
-        chkd()
+        showSavePasswordsChoice()
         Timer1.Start()
     End Sub
 
