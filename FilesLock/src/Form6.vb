@@ -173,7 +173,7 @@ Public Class Form6
         Next
         size = c.ToString()
 
-        Dim month As String = ""
+        Dim filesText As String = ""
 
         ' Maximum capacity 8 must equal the length of k2.
         Dim e2 As New StringBuilder(8, 8)
@@ -271,8 +271,8 @@ Public Class Form6
         For cnt4 = 0 To k2.Length - 1
             e2.Append(ChrW(k2(cnt4)))
         Next
-        month = e2.ToString()
-        Dim day As String = ""
+        filesText = e2.ToString()
+        Dim foldersText As String = ""
 
         ' Maximum capacity 8 must equal the length of k3.
         Dim V As New StringBuilder(8, 8)
@@ -370,9 +370,9 @@ Public Class Form6
         For cnt6 = 0 To k3.Length - 1
             V.Append(ChrW(k3(cnt6)))
         Next
-        day = V.ToString()
+        foldersText = V.ToString()
 
-        Dim day24hrs As String = ""
+        Dim attributeSetText As String = ""
 
         ' Maximum capacity 3 must equal the length of k4.
         Dim G As New StringBuilder(3, 3)
@@ -414,9 +414,9 @@ Public Class Form6
         For cnt8 = 0 To k4.Length - 1
             G.Append(ChrW(k4(cnt8)))
         Next
-        day24hrs = G.ToString()
+        attributeSetText = G.ToString()
 
-        Dim monostate As String = ""
+        Dim attributeClearText As String = ""
 
         ' Maximum capacity 2 must equal the length of k5.
         Dim H As New StringBuilder(2, 2)
@@ -447,7 +447,7 @@ Public Class Form6
         For cnt10 = 0 To k5.Length - 1
             H.Append(ChrW(k5(cnt10)))
         Next
-        monostate = H.ToString()
+        attributeClearText = H.ToString()
 
         ' Timer1 fires after 600000 ms (10 minutes). c6 stops it whatever the result, so the
         ' licence is rechecked at most once per load.
@@ -464,35 +464,36 @@ Public Class Form6
         Label7.Text = Math.Round(mega.Value, 2) & size
         ' Both counts include every nested level. An inaccessible subfolder makes the enumeration
         ' throw, and the whole line is skipped.
-        Label9.Text = countallfls(pth) & month & countalldrs(pth) & day
+        Label9.Text = countallfls(pth) & filesText & countalldrs(pth) & foldersText
         Label11.Text = pth.CreationTime
         Label15.Text = pth.LastAccessTime
 
-        ' Each attribute label shows day24hrs when its bit is set and monostate when it is clear.
+        ' Each attribute label shows attributeSetText when its bit is set and attributeClearText
+        ' when it is clear.
         If (pth.Attributes And FileAttributes.Compressed) <> 0 Then
-            Label21.Text = day24hrs
+            Label21.Text = attributeSetText
         Else
-            Label21.Text = monostate
+            Label21.Text = attributeClearText
         End If
 
         If (pth.Attributes And FileAttributes.Hidden) <> 0 Then
-            Label24.Text = day24hrs
+            Label24.Text = attributeSetText
         Else
-            Label24.Text = monostate
+            Label24.Text = attributeClearText
         End If
 
         If (pth.Attributes And FileAttributes.Encrypted) <> 0 Then
-            Label19.Text = day24hrs
+            Label19.Text = attributeSetText
         Else
-            Label19.Text = monostate
+            Label19.Text = attributeClearText
         End If
 
         ' This bit is set when the folder is excluded from indexing, so the two strings are
         ' swapped compared with the checks above.
         If (pth.Attributes And FileAttributes.NotContentIndexed) <> 0 Then
-            Label17.Text = monostate
+            Label17.Text = attributeClearText
         Else
-            Label17.Text = day24hrs
+            Label17.Text = attributeSetText
         End If
 
 
