@@ -1,5 +1,4 @@
 Partial Public Class Form4
-    Dim valueForm2NumUpDown As Decimal
 
     ''' <summary>
     ''' Applies the saved scheme to every window of the tool. Referring to Form1, Form2 and the
