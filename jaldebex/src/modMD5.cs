@@ -13,8 +13,8 @@ namespace jaldebex
 			
             // Text is encoded as UTF-16 little-endian, so this digest differs from one taken over
             // UTF-8 bytes of the same text.
-            UnicodeEncoding objUTF8 = new UnicodeEncoding();
-			bytValue = objUTF8.GetBytes(strMessage);
+            UnicodeEncoding objUnicode = new UnicodeEncoding();
+			bytValue = objUnicode.GetBytes(strMessage);
 			
 			System.Security.Cryptography.MD5CryptoServiceProvider objMD5 = new System.Security.Cryptography.MD5CryptoServiceProvider();
 			bytHash = objMD5.ComputeHash(bytValue);
