@@ -396,7 +396,7 @@ Partial Public Class Form3
                 My.Settings.Save()
             End If
         Catch ex As Exception
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
         End Try 
 
     End Sub

@@ -414,7 +414,7 @@ Partial Public Class Form3
         Catch ex As Exception
             ' The password was not stored (no rights, storage limit exceeded): say so, and leave
             ' FS and this window as they are.
-            MsgBox(ex.Message.ToString)
+            MsgBox(ex.Message)
             Exit Sub
         End Try
 
